@@ -360,12 +360,13 @@ Public Class Calculator
         Dim d_Time As DateTime
         ' Fifteen degrees of rotation make one hour, so ut = 90 is 06:00 UT.
         GMT = ut / 15 ' Convert degrees to hours
-        ' An offset containing a dash is taken as behind UTC; "05:30" adds 5.5 hours.
+        ' An offset containing a dash is taken as behind UTC; the sign is dropped before the
+        ' hours and minutes are read, so "+05:30" and "05:30" add 5.5 hours.
         If Split(iLocation.UTC, "-").GetUpperBound(0) > 0 Then
-            tmp = CDate(iLocation.UTC).TimeOfDay
+            tmp = CDate(iLocation.UTC.Trim("+"c, "-"c)).TimeOfDay
             GMT_Diff = tmp.TotalHours * -1
         Else
-            tmp = CDate(iLocation.UTC).TimeOfDay
+            tmp = CDate(iLocation.UTC.Trim("+"c, "-"c)).TimeOfDay
             GMT_Diff = tmp.TotalHours
         End If
         If iLocation.DayLightTime Then
