@@ -674,7 +674,7 @@ Public Class frmSetup
             nudMaghribAdjustment.Value = CDec(iSetupInfo.MaghribAdjustment)
             nudIshaatwilightangle.Value = CDec(iSetupInfo.IshaTwilightAngle)
             ' The check box is set before the dates on purpose. Checking it raises
-            ' CheckStateChanged, which calls SetDaylightsaving and fills both pickers with the
+            ' CheckedChanged, which calls SetDaylightsaving and fills both pickers with the
             ' April and October suggestions. Only the saved dates assigned after that call
             ' survive.
             chkDayLightTime.Checked = iSetupInfo.Location.DayLightTime
@@ -741,7 +741,7 @@ Public Class frmSetup
         nudIshaatwilightangle.Value = 18
         chkDayLightTime.Checked = False
         ' Enabled is set directly because assigning False to an already unchecked box raises no
-        ' CheckStateChanged, so the handler would not disable the pickers.
+        ' CheckedChanged, so the handler would not disable the pickers.
         dtpStartDate.Enabled = chkDayLightTime.Checked
         dtpEndDate.Enabled = chkDayLightTime.Checked
         ' The suggested April and October dates are filled in even though the pickers stay
@@ -1436,7 +1436,7 @@ Public Class frmSetup
         End Try
     End Sub
     '.........................................................................................
-    '   Name:       Handels chkDayLightTime.CheckStateChanged
+    '   Name:       Handels chkDayLightTime.CheckedChanged
     '
     '   Type:       Private
     '
@@ -1458,7 +1458,7 @@ Public Class frmSetup
     '
     '
     '.........................................................................................
-    Private Sub chkDayLightTime_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDayLightTime.CheckStateChanged
+    Private Sub chkDayLightTime_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDayLightTime.CheckedChanged
         Try
             dtpStartDate.Enabled = chkDayLightTime.Checked
             dtpEndDate.Enabled = chkDayLightTime.Checked
@@ -1873,7 +1873,7 @@ Public Class frmSetup
         End Try
     End Sub
     '.........................................................................................
-    '   Name:       Handels chkNotify.CheckStateChanged
+    '   Name:       Handels chkNotify.CheckedChanged
     '
     '   Type:       Private
     '
@@ -1894,7 +1894,7 @@ Public Class frmSetup
     '
     '
     '.........................................................................................
-    Private Sub chkNotify_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkNotify.CheckStateChanged
+    Private Sub chkNotify_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkNotify.CheckedChanged
         Try
             ' Athan follows Notify on every change, so Athan is never left on while Notify is off.
             chkAthan.Checked = chkNotify.Checked

@@ -8,7 +8,7 @@ Public Class SetupTests
         zSetupInfo.Location = NewLocation("Makkah", "21-25-N", "39-49-E", "+03:00")
         zSetupInfo.Location.Country = "Saudi Arabia"
         zSetupInfo.Location.DayLightTime = True
-        zSetupInfo.Location.SartDate = #4/5/2026#
+        zSetupInfo.Location.SartDate = #3/29/2026#
         zSetupInfo.Location.EndDate = #10/25/2026#
         zSetupInfo.FajrTwilightAngle = 19
         zSetupInfo.AsrShadowlength = 2
@@ -44,6 +44,19 @@ Public Class SetupTests
             Assert.Equal("Makkah", CType(Member(zfSetup, "cmbCity"), ComboBox).Text)
             ' Equal, so Back closes Setup without asking to save.
             Assert.True(zSetupInfo.Equals(Invoke(zfSetup, "SetSetupInfo")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavedNotifyAndDaylightSavingLeaveTheirControlsEnabled()
+        DeleteSavedFiles()
+        SavedMakkahSetup()
+        Using zfMain As frmSalatAlmanac = ShowMainForm(), zfSetup As frmSetup = ShowSetupForm(zfMain)
+            Dim zchkAthan As CheckBox = CType(Member(zfSetup, "chkAthan"), CheckBox)
+            Assert.True(zchkAthan.Checked)
+            Assert.True(zchkAthan.Enabled)
+            Assert.True(CType(Member(zfSetup, "dtpStartDate"), Control).Enabled)
+            Assert.True(CType(Member(zfSetup, "dtpEndDate"), Control).Enabled)
         End Using
     End Sub
 
