@@ -49,13 +49,13 @@ Public Class Calculator
         Dim Decli As Double ' In radians
         Decli = Math.Asin(0.39795 * Math.Cos(0.2163108 + 2 * Math.Atan(0.9671396 * Math.Tan(0.0086 * (iDayofYear - 186)))))
         Dim DayLight As Double ' Hours
-        ' Math.Acos returns NaN when its argument leaves -1..1, which happens where the sun never
-        ' sets or never rises.
-        DayLight = 24 - (24 / pi) * Math.Acos((Math.Sin(0.8333 * (pi / 180)) + Math.Sin(iLat * pi / 180) * Math.Sin(Decli)) / (Math.Cos(iLat * pi / 180) * Math.Cos(Decli)))
+        ' The argument leaves -1..1 where the sun never sets or never rises; held at the bound, it
+        ' gives 24 or 0 hours instead of the NaN of Math.Acos.
+        DayLight = 24 - (24 / pi) * Math.Acos(Math.Max(-1, Math.Min(1, (Math.Sin(0.8333 * (pi / 180)) + Math.Sin(iLat * pi / 180) * Math.Sin(Decli)) / (Math.Cos(iLat * pi / 180) * Math.Cos(Decli)))))
 
         Dim TimeOfDay As TimeSpan
-        ' Only the time of day is kept, so anything from 24 hours up wraps back towards zero.
-        TimeOfDay = MyDate.AddHours(DayLight).TimeOfDay
+        ' The span since MyDate, so a full 24 hours stays 24 and does not wrap to zero.
+        TimeOfDay = MyDate.AddHours(DayLight).Subtract(MyDate)
         Return TimeOfDay.TotalHours
     End Function
     ''' <summary>
@@ -117,7 +117,8 @@ Public Class Calculator
         Else
             Long2 = CDbl(iTo.Longitude) * rads
         End If
-        d_Distance = Math.Round((Math.Acos(Math.Sin(Lat1) * Math.Sin(Lat2) + Math.Cos(Lat1) * Math.Cos(Lat2) * Math.Cos(Long2 - Long1)) * 6371), 2)
+        ' Rounding can push the cosine just above 1 for the same place; held at 1, that gives 0.
+        d_Distance = Math.Round((Math.Acos(Math.Min(1, Math.Sin(Lat1) * Math.Sin(Lat2) + Math.Cos(Lat1) * Math.Cos(Lat2) * Math.Cos(Long2 - Long1))) * 6371), 2)
         Return Math.Round(d_Distance, 2)
     End Function
     Public Function GetDircetion(ByVal iFrom As Setup.Location, ByVal iTo As Setup.Location) As Single
@@ -158,19 +159,20 @@ Public Class Calculator
         Dim Dec As Int16 = Math.Floor(Degree)
         Dim Minutes As Int16 = Math.Floor((Degree - Dec) * 60)
         Dim Seconds As Int16 = Math.Round(((Degree - Dec - (Minutes / 60)) * 3600))
+        Dim sDec As String = Dec, sMinutes As String = Minutes, sSeconds As String = Seconds
         If Dec < 100 Then
-            Dec = "0" + Dec
+            sDec = "0" & sDec
         End If
         If Dec < 10 Then
-            Dec = "0" + Dec
+            sDec = "0" & sDec
         End If
         If Minutes < 10 Then
-            Minutes = "0" + Minutes
+            sMinutes = "0" & sMinutes
         End If
         If Seconds < 10 Then
-            Seconds = "0" + Seconds
+            sSeconds = "0" & sSeconds
         End If
-        Return Dec & "° " & Minutes & Chr(146) & Seconds & Chr(148)
+        Return sDec & "° " & sMinutes & Chr(146) & sSeconds & Chr(148)
     End Function
     ''' <summary>
     ''' Text coordinates have at least two dashes, as in "21-30-N"; a negative number such as

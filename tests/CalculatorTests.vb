@@ -13,6 +13,9 @@ Public Class CalculatorTests
         Assert.InRange(zCalculator.GetDistance_Spherical_law(zNewYork, zMakkah), 10250.0!, 10350.0!)
         Assert.InRange(zCalculator.GetDaylightHours(0, 80), 12.0, 12.25)
         Assert.InRange(zCalculator.GetDaylightHours(40.72!, 355), 9.1, 9.4)
+        ' Inside the polar circle at the solstices: the midnight sun and the polar night.
+        Assert.Equal(24.0, zCalculator.GetDaylightHours(69.65!, 172))
+        Assert.Equal(0.0, zCalculator.GetDaylightHours(69.65!, 355))
     End Sub
 
 End Class
