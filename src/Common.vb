@@ -172,6 +172,7 @@ Public Module Common
         e.DrawString(iText, iFont1, iBrush, iPoint.X, iPoint.Y)
 
         iBrush.Dispose()
+        iFont1.Dispose()
 
     End Sub
 
@@ -216,6 +217,7 @@ Public Module Common
         Next iCounter
 
         iBrush.Dispose()
+        iFont1.Dispose()
 
         ' iPoint is a structure passed ByVal, so moving Y here does not move the caller's point.
         Return iPoint.Y
@@ -253,6 +255,7 @@ Public Module Common
         'time on the screen.
 
         Dim iY As Integer
+        Dim iFont As New Font(ENGLISH_FONT, 12, FontStyle.Bold)
         Dim iSalat As New Salat
         Dim iFajr, iDhuhr, iAsr, iMaghrib, iIsha As Salat.SalatInfo
 
@@ -278,40 +281,41 @@ Public Module Common
         ' instead of a time.
         If iFajr.PersistingTwilight Then
             WriteString(iFajr.Name.ToString + " ~ " + "Persisting Twilight", _
-                New Font(ENGLISH_FONT, 12, FontStyle.Bold), _
+                iFont, _
                 iScreenSize.Width, iY, e.Graphics)
         Else
             WriteString(iFajr.Name.ToString + " ~ " + iFajr.Time.ToShortTimeString, _
-                    New Font(ENGLISH_FONT, 12, FontStyle.Bold), _
+                    iFont, _
                     iScreenSize.Width, iY, e.Graphics)
         End If
 
         iY += 25
         WriteString(iDhuhr.Name.ToString + " ~ " + iDhuhr.Time.ToShortTimeString, _
-                New Font(ENGLISH_FONT, 12, FontStyle.Bold), _
+                iFont, _
                 iScreenSize.Width, iY, e.Graphics)
 
         iY += 25
         WriteString(iAsr.Name.ToString + " ~ " + iAsr.Time.ToShortTimeString, _
-                New Font(ENGLISH_FONT, 12, FontStyle.Bold), _
+                iFont, _
                 iScreenSize.Width, iY, e.Graphics)
 
 
         iY += 25
         WriteString(iMaghrib.Name.ToString + " ~ " + iMaghrib.Time.ToShortTimeString, _
-                New Font(ENGLISH_FONT, 12, FontStyle.Bold), _
+                iFont, _
                 iScreenSize.Width, iY, e.Graphics)
 
         iY += 25
         If iIsha.PersistingTwilight Then
             WriteString(iIsha.Name.ToString + " ~ " + "Persisting Twilight", _
-                New Font(ENGLISH_FONT, 12, FontStyle.Bold), _
+                iFont, _
                 iScreenSize.Width, iY, e.Graphics)
         Else
             WriteString(iIsha.Name.ToString + " ~ " + iIsha.Time.ToShortTimeString, _
-                    New Font(ENGLISH_FONT, 12, FontStyle.Bold), _
+                    iFont, _
                     iScreenSize.Width, iY, e.Graphics)
         End If
+        iFont.Dispose()
 
     End Sub
 
@@ -322,12 +326,13 @@ Public Module Common
         Dim iSalat As New Salat
         Dim iSunInfo As Calculator.SunInfo
         Dim iText As String
+        Dim iFont As New Font(ENGLISH_FONT, 8, FontStyle.Italic)
 
         iSunInfo = iSalat.GetSunInfo(iLocation, Now)
 
         iText = Now.ToShortDateString
         WriteString(iText, _
-                New Font(ENGLISH_FONT, 8, FontStyle.Italic), _
+                iFont, _
                 iScreenSize, _
                 New Point(2, iScreenSize.Height / 1.36F), _
                 e.Graphics)
@@ -335,7 +340,7 @@ Public Module Common
 
         iText = iLocation.City
         WriteString(iText, _
-            New Font(ENGLISH_FONT, 8, FontStyle.Italic), _
+            iFont, _
             iScreenSize, _
             New Point(2, iScreenSize.Height / 1.36F + 10), _
             e.Graphics)
@@ -345,14 +350,14 @@ Public Module Common
             If Now >= iLocation.SartDate And Now <= iLocation.EndDate Then
                 iText = "UTC/GMT" + iLocation.UTC + " + 1"
                 WriteString(iText, _
-                    New Font(ENGLISH_FONT, 8, FontStyle.Italic), _
+                    iFont, _
                     iScreenSize, _
                     New Point(2, iScreenSize.Height / 1.36F + 20), _
                     e.Graphics)
             Else
                 iText = "UTC/GMT" + iLocation.UTC
                 WriteString(iText, _
-                    New Font(ENGLISH_FONT, 8, FontStyle.Italic), _
+                    iFont, _
                     iScreenSize, _
                     New Point(2, iScreenSize.Height / 1.36F + 20), _
                     e.Graphics)
@@ -361,7 +366,7 @@ Public Module Common
         Else
             iText = "UTC/GMT" + iLocation.UTC
             WriteString(iText, _
-                New Font(ENGLISH_FONT, 8, FontStyle.Italic), _
+                iFont, _
                 iScreenSize, _
                 New Point(2, iScreenSize.Height / 1.36F + 20), _
                 e.Graphics)
@@ -370,17 +375,18 @@ Public Module Common
 
         iText = "Sun rise ~ " + iSunInfo.SunRise.ToShortTimeString
         WriteString(iText, _
-            New Font(ENGLISH_FONT, 8, FontStyle.Italic), _
+            iFont, _
             iScreenSize, _
             New Point(2, iScreenSize.Height / 1.36F + 30), _
             e.Graphics)
 
         iText = "Sun set ~ " + iSunInfo.SunSet.ToShortTimeString
         WriteString(iText, _
-            New Font(ENGLISH_FONT, 8, FontStyle.Italic), _
+            iFont, _
             iScreenSize, _
             New Point(2, iScreenSize.Height / 1.36F + 40), _
             e.Graphics)
+        iFont.Dispose()
 
     End Sub
 #End Region

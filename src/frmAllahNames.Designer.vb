@@ -5,6 +5,9 @@ Partial Public Class frmAllahNames
 
     'Form overrides dispose.
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
         MyBase.Dispose(disposing)
     End Sub
 

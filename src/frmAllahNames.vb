@@ -76,6 +76,8 @@ Public Class frmAllahNames
         Dim cLine As Int16
         Dim rect As Rectangle
         Dim mImage As Bitmap
+        Dim nFont As New Font("Times New Roman", 9, FontStyle.Bold)
+        Dim sFont As New Font("Times New Roman", 8, FontStyle.Bold)
 
         ' Layout is measured from a quarter of the form height; with height 320 the image is drawn
         ' at y 80, the pronunciation at 145 and the meaning at 170.
@@ -102,24 +104,26 @@ Public Class frmAllahNames
             If Not IsDBNull(gAllahNames.Item(cRow)("Pronounce")) Then
                 If Common.gAllahNameRow = 85 Or Common.gAllahNameRow = 86 Then
                     Dim pArr As String() = Split(CType(gAllahNames.Item(cRow)("Pronounce"), String), ",")
-                    Common.WriteString(Trim(pArr(0)), New Font("Times New Roman", 9, FontStyle.Bold), Me.Size.Width, CType(cLine, Int16), gGraphics)
+                    Common.WriteString(Trim(pArr(0)), nFont, Me.Size.Width, CType(cLine, Int16), gGraphics)
                     cLine = CType(cLine + 15, Int16)
-                    Common.WriteString(Trim(pArr(1)), New Font("Times New Roman", 9, FontStyle.Bold), Me.Size.Width, CType(cLine, Int16), gGraphics)
+                    Common.WriteString(Trim(pArr(1)), nFont, Me.Size.Width, CType(cLine, Int16), gGraphics)
                 Else
-                    Common.WriteString(CType(gAllahNames.Item(cRow)("Pronounce"), String), New Font("Times New Roman", 9, FontStyle.Bold), Me.Size.Width, CType(cLine, Int16), gGraphics)
+                    Common.WriteString(CType(gAllahNames.Item(cRow)("Pronounce"), String), nFont, Me.Size.Width, CType(cLine, Int16), gGraphics)
                 End If
             End If
             ' The meaning sits 25 pixels below the last pronunciation line, e.g. at 185 instead of
             ' 170 for the two-line entries.
             cLine = CType(cLine + 25, Int16)
             If Common.gAllahNameRow = 85 Or Common.gAllahNameRow = 86 Then
-                Common.WriteString(Trim(CType(gAllahNames.Item(cRow)("Meaning"), String)), New Font("Times New Roman", 8, FontStyle.Bold), Me.Width, cLine, gGraphics)
+                Common.WriteString(Trim(CType(gAllahNames.Item(cRow)("Meaning"), String)), sFont, Me.Width, cLine, gGraphics)
             Else
-                Common.WriteString(Trim(CType(gAllahNames.Item(cRow)("Meaning"), String)), New Font("Times New Roman", 9, FontStyle.Bold), Me.Width, cLine, gGraphics)
+                Common.WriteString(Trim(CType(gAllahNames.Item(cRow)("Meaning"), String)), nFont, Me.Width, cLine, gGraphics)
             End If
         Else
             MessageBox.Show("Allah Names not found...", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End If
+        nFont.Dispose()
+        sFont.Dispose()
 
     End Sub
 

@@ -148,6 +148,9 @@ Public Class frmQuickReference
 
 #Region "Panel Paint"
     Private Sub pnlMessage_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlMessage.Paint
+        Dim tFont As New Font("Times New Roman", 14, FontStyle.Bold)
+        Dim vFont As New Font("Times New Roman", 12, FontStyle.Bold)
+        Dim cFont As New Font("Times New Roman", 8, FontStyle.Italic)
         Try
             ' The background is sized to the panel. The bismillah below is sized to gSize, so the
             ' two scale independently if they ever differ.
@@ -157,15 +160,18 @@ Public Class frmQuickReference
             If SalatAlmanac.Common.gIsTrialVersion Then
                 ' The title sits at one sixth of the panel height. For example, a height of 320
                 ' gives 53.33.
-                SalatAlmanac.Common.WriteString(SalatAlmanac.Common.TrialName, New Font("Times New Roman", 14, FontStyle.Bold), pnlMessage.Width, CSng(pnlMessage.Height / 6), e.Graphics)
+                SalatAlmanac.Common.WriteString(SalatAlmanac.Common.TrialName, tFont, pnlMessage.Width, CSng(pnlMessage.Height / 6), e.Graphics)
             Else
-                SalatAlmanac.Common.WriteString(Me.Name, New Font("Times New Roman", 14, FontStyle.Bold), pnlMessage.Width, CSng(pnlMessage.Height / 6), e.Graphics)
+                SalatAlmanac.Common.WriteString(Me.Name, tFont, pnlMessage.Width, CSng(pnlMessage.Height / 6), e.Graphics)
             End If
-            SalatAlmanac.Common.WriteString("Version " & SalatAlmanac.Common.Version, New Font("Times New Roman", 12, FontStyle.Bold), pnlMessage.Size, New Point(5, CInt(pnlMessage.Height / 1.5)), e.Graphics)
-            SalatAlmanac.Common.WriteString(SalatAlmanac.Common.Copyright, New Font("Times New Roman", 8, FontStyle.Italic), pnlMessage.Size, New Point(5, CInt(pnlMessage.Height / 1.5 + 20)), e.Graphics)
+            SalatAlmanac.Common.WriteString("Version " & SalatAlmanac.Common.Version, vFont, pnlMessage.Size, New Point(5, CInt(pnlMessage.Height / 1.5)), e.Graphics)
+            SalatAlmanac.Common.WriteString(SalatAlmanac.Common.Copyright, cFont, pnlMessage.Size, New Point(5, CInt(pnlMessage.Height / 1.5 + 20)), e.Graphics)
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
+        tFont.Dispose()
+        vFont.Dispose()
+        cFont.Dispose()
     End Sub
 #End Region
 
