@@ -88,7 +88,7 @@ Public Class ClickableLabel
                 buf_width = 2
 
             Case Windows.Forms.BorderStyle.Fixed3D
-                gr.DrawRectangle(black_pen, ClientRectangle)
+                gr.DrawRectangle(black_pen, 0, 0, Width - 1, Height - 1)
                 buf_width = 2
 
             Case Windows.Forms.BorderStyle.None

@@ -2388,6 +2388,7 @@ Public Class frmSetup
             pnlPersonalList.Visible = False
             pnlSetup.Visible = True
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
     '.........................................................................................
