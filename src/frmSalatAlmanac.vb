@@ -42,7 +42,7 @@ Public Class frmSalatAlmanac
         gCity = New DataSet("City")
         gCity.ReadXml(New Xml.XmlTextReader(GetResource("lkCity.xml")))
         gCountryDataView = New DataView(gCity.Tables("lkCountry"), "", "Name", DataViewRowState.CurrentRows)
-        gMyListView = PerosnalList.Load()
+        gMyListView = PersonalList.Load()
         gSetupInfo = Setup.Load()
     End Sub
 

@@ -251,7 +251,7 @@ Public Class frmSetup
         Set(ByVal Value As DataView)
             ' The view needs Name, Latitude, Longitude and UTC columns and a sort on Name for the
             ' Find calls. Personal list edits are made directly to this view and written by
-            ' PerosnalList.Save.
+            ' PersonalList.Save.
             gMyListView = Value
         End Set
     End Property
@@ -2012,7 +2012,7 @@ Public Class frmSetup
     '   Calls:      SetBackGround 
     '               SetBissmillah
     '
-    '   Description: Ia called wnehever the PerosnalList page needs to be repainted.
+    '   Description: Ia called wnehever the PersonalList page needs to be repainted.
     '                Draws the PersonalList form in its default or current configuration.
     '
     '   Modification log:
@@ -2360,7 +2360,7 @@ Public Class frmSetup
     '               
     '   Returns:    None
     '            
-    '   Calls:      PerosnalList.Save()
+    '   Calls:      PersonalList.Save()
     '               
     '
     '   Description: Is called whenever the user wants to go back to the Setup form.
@@ -2375,7 +2375,7 @@ Public Class frmSetup
             ' The list is written and cmbMyList rebound only when a row was added, edited or
             ' deleted since the panel was opened. Rebinding lets the setup combo show those rows.
             If gIsPersonalListChange Then
-                If PerosnalList.Save(gMyListView) Then
+                If PersonalList.Save(gMyListView) Then
                     With cmbMyList
                         .ValueMember = "Name"
                         .DisplayMember = "Name"

@@ -2,7 +2,7 @@
 ''' The user's own list of places, kept in MyList.csv beside the program: one row a place, with
 ''' its Name, Latitude ("34-3-N"), Longitude ("118-12-W") and UTC ("-08:00"), each in quotes.
 ''' </summary>
-Public Class PerosnalList
+Public Class PersonalList
 
     Private Const LIST_FILE As String = "MyList.csv"
     Private Shared ReadOnly COLUMNS() As String = {"Name", "Latitude", "Longitude", "UTC"}

@@ -1,6 +1,6 @@
 Imports SalatAlmanac
 
-Public Class PerosnalListTests
+Public Class PersonalListTests
 
     <Fact>
     Public Sub PlacesAddedAndDeletedInSetupAreWrittenToMyList()
@@ -21,7 +21,7 @@ Public Class PerosnalListTests
             Click(CType(Member(zfSetup, "btnDelete"), Control))
             Click(CType(Member(zfSetup, "btnPeronalListBack"), Control))
 
-            Dim zRead As DataView = PerosnalList.Load()
+            Dim zRead As DataView = PersonalList.Load()
             Assert.Equal(1, zRead.Count)
             Assert.Equal(New Object() {"Los Angeles", "34-3-S", "118-14-W", "-08:00"}, zRead(0).Row.ItemArray)
             Dim zcmbMyList As ComboBox = CType(Member(zfSetup, "cmbMyList"), ComboBox)
@@ -33,10 +33,10 @@ Public Class PerosnalListTests
     <Fact>
     Public Sub NameWithQuotesAndCommasReadsBackTheSame()
         DeleteSavedFiles()
-        Dim zList As DataView = PerosnalList.Load()
+        Dim zList As DataView = PersonalList.Load()
         zList.Table.Rows.Add("Apostle's Town, ""Old""", "51-30-N", "0-7-W", "+00:00")
-        Assert.True(PerosnalList.Save(zList))
-        Assert.Equal(zList(0).Row.ItemArray, PerosnalList.Load()(0).Row.ItemArray)
+        Assert.True(PersonalList.Save(zList))
+        Assert.Equal(zList(0).Row.ItemArray, PersonalList.Load()(0).Row.ItemArray)
     End Sub
 
 End Class
