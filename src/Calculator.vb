@@ -121,8 +121,8 @@ Public Class Calculator
         d_Distance = Math.Round((Math.Acos(Math.Min(1, Math.Sin(Lat1) * Math.Sin(Lat2) + Math.Cos(Lat1) * Math.Cos(Lat2) * Math.Cos(Long2 - Long1))) * 6371), 2)
         Return Math.Round(d_Distance, 2)
     End Function
-    Public Function GetDircetion(ByVal iFrom As Setup.Location, ByVal iTo As Setup.Location) As Single
-        Dim d_Direciton As Single
+    Public Function GetDirection(ByVal iFrom As Setup.Location, ByVal iTo As Setup.Location) As Single
+        Dim d_Direction As Single
         Dim Lat1, Long1, Lat2, Long2 As Single
         If GetDegreeFormat(iFrom.Latitude) = DegreeFormat.Text Then
             Lat1 = DegreeToDecimal(iFrom.Latitude) * rads
@@ -145,8 +145,8 @@ Public Class Calculator
             Long2 = CDbl(iTo.Longitude) * rads
         End If
         ' Initial bearing from iFrom towards iTo, in radians between -pi and pi.
-        d_Direciton = Math.Atan2(Math.Sin(Long2 - Long1) * Math.Cos(Lat2), Math.Cos(Lat1) * Math.Sin(Lat2) - Math.Sin(Lat1) * Math.Cos(Lat2) * Math.Cos(Long2 - Long1))
-        Return Math.Round(RadianToCompassBearing(d_Direciton) * degs, 2)
+        d_Direction = Math.Atan2(Math.Sin(Long2 - Long1) * Math.Cos(Lat2), Math.Cos(Lat1) * Math.Sin(Lat2) - Math.Sin(Lat1) * Math.Cos(Lat2) * Math.Cos(Long2 - Long1))
+        Return Math.Round(RadianToCompassBearing(d_Direction) * degs, 2)
     End Function
     Private Function RadianToCompassBearing(ByVal rad As Single) As Single
         ' Shifts the angle into 0..2pi, so -pi/2 becomes 3pi/2, which is 270 degrees or due west.

@@ -1,5 +1,5 @@
 Public Module Common
-#Region "Constatns ..."
+#Region "Constants ..."
     'I prefer to initialize all constants with Underscores for all
     ' uppercase letters,
     ' i.e. INSTALLATION_DATE

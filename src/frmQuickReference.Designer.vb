@@ -17,7 +17,7 @@ Partial Class frmQuickReference
     End Sub
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
-    Friend WithEvents tvQuickRefernce As System.Windows.Forms.TreeView
+    Friend WithEvents tvQuickReference As System.Windows.Forms.TreeView
     Friend WithEvents pnlMessage As System.Windows.Forms.Panel
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -25,53 +25,53 @@ Partial Class frmQuickReference
     'Do not modify it using the code editor.
     Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
     Friend WithEvents txtQuickReference As System.Windows.Forms.TextBox
-    Friend WithEvents tabQuickReferance As System.Windows.Forms.TabControl
+    Friend WithEvents tabQuickReference As System.Windows.Forms.TabControl
     Friend WithEvents txtAbout As System.Windows.Forms.TextBox
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Me.tabQuickReferance = New System.Windows.Forms.TabControl
+        Me.tabQuickReference = New System.Windows.Forms.TabControl
         Me.TabPage1 = New System.Windows.Forms.TabPage
-        Me.tvQuickRefernce = New System.Windows.Forms.TreeView
+        Me.tvQuickReference = New System.Windows.Forms.TreeView
         Me.TabPage3 = New System.Windows.Forms.TabPage
         Me.txtQuickReference = New System.Windows.Forms.TextBox
         Me.TabPage2 = New System.Windows.Forms.TabPage
         Me.pnlMessage = New System.Windows.Forms.Panel
         Me.txtAbout = New System.Windows.Forms.TextBox
-        Me.tabQuickReferance.SuspendLayout()
+        Me.tabQuickReference.SuspendLayout()
         Me.TabPage1.SuspendLayout()
         Me.TabPage3.SuspendLayout()
         Me.TabPage2.SuspendLayout()
         Me.pnlMessage.SuspendLayout()
         Me.SuspendLayout()
         '
-        'tabQuickReferance
+        'tabQuickReference
         '
-        Me.tabQuickReferance.Controls.Add(Me.TabPage1)
-        Me.tabQuickReferance.Controls.Add(Me.TabPage3)
-        Me.tabQuickReferance.Controls.Add(Me.TabPage2)
-        Me.tabQuickReferance.Location = New System.Drawing.Point(2, 0)
-        Me.tabQuickReferance.Name = "tabQuickReferance"
-        Me.tabQuickReferance.SelectedIndex = 0
-        Me.tabQuickReferance.Size = New System.Drawing.Size(240, 296)
-        Me.tabQuickReferance.TabIndex = 0
+        Me.tabQuickReference.Controls.Add(Me.TabPage1)
+        Me.tabQuickReference.Controls.Add(Me.TabPage3)
+        Me.tabQuickReference.Controls.Add(Me.TabPage2)
+        Me.tabQuickReference.Location = New System.Drawing.Point(2, 0)
+        Me.tabQuickReference.Name = "tabQuickReference"
+        Me.tabQuickReference.SelectedIndex = 0
+        Me.tabQuickReference.Size = New System.Drawing.Size(240, 296)
+        Me.tabQuickReference.TabIndex = 0
         '
         'TabPage1
         '
-        Me.TabPage1.Controls.Add(Me.tvQuickRefernce)
+        Me.TabPage1.Controls.Add(Me.tvQuickReference)
         Me.TabPage1.Location = New System.Drawing.Point(4, 23)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Size = New System.Drawing.Size(232, 269)
         Me.TabPage1.TabIndex = 0
         Me.TabPage1.Text = "Links"
         '
-        'tvQuickRefernce
+        'tvQuickReference
         '
-        Me.tvQuickRefernce.ImageIndex = -1
-        Me.tvQuickRefernce.Location = New System.Drawing.Point(-9, 0)
-        Me.tvQuickRefernce.Name = "tvQuickRefernce"
-        Me.tvQuickRefernce.Nodes.AddRange(New System.Windows.Forms.TreeNode() {New System.Windows.Forms.TreeNode("Main Screen", New System.Windows.Forms.TreeNode() {New System.Windows.Forms.TreeNode("Allah Names"), New System.Windows.Forms.TreeNode("Setup", New System.Windows.Forms.TreeNode() {New System.Windows.Forms.TreeNode("Location", New System.Windows.Forms.TreeNode() {New System.Windows.Forms.TreeNode("My List")}), New System.Windows.Forms.TreeNode("Salat Setting"), New System.Windows.Forms.TreeNode("DayLight Saving Time"), New System.Windows.Forms.TreeNode("Notify Me"), New System.Windows.Forms.TreeNode("Preview"), New System.Windows.Forms.TreeNode("Save"), New System.Windows.Forms.TreeNode("Back")}), New System.Windows.Forms.TreeNode("Next Schedule"), New System.Windows.Forms.TreeNode("Day Schedule"), New System.Windows.Forms.TreeNode("Monthly Schedule"), New System.Windows.Forms.TreeNode("Fasting Schedule"), New System.Windows.Forms.TreeNode("Qibla Direction"), New System.Windows.Forms.TreeNode("Quick Reference"), New System.Windows.Forms.TreeNode("Exit")}), New System.Windows.Forms.TreeNode("About Persisting Twilight", New System.Windows.Forms.TreeNode() {New System.Windows.Forms.TreeNode("Nearest latitude"), New System.Windows.Forms.TreeNode("Nearest day"), New System.Windows.Forms.TreeNode("Middle of night"), New System.Windows.Forms.TreeNode("One seventh of night")})})
-        Me.tvQuickRefernce.SelectedImageIndex = -1
-        Me.tvQuickRefernce.Size = New System.Drawing.Size(240, 264)
-        Me.tvQuickRefernce.TabIndex = 0
+        Me.tvQuickReference.ImageIndex = -1
+        Me.tvQuickReference.Location = New System.Drawing.Point(-9, 0)
+        Me.tvQuickReference.Name = "tvQuickReference"
+        Me.tvQuickReference.Nodes.AddRange(New System.Windows.Forms.TreeNode() {New System.Windows.Forms.TreeNode("Main Screen", New System.Windows.Forms.TreeNode() {New System.Windows.Forms.TreeNode("Allah Names"), New System.Windows.Forms.TreeNode("Setup", New System.Windows.Forms.TreeNode() {New System.Windows.Forms.TreeNode("Location", New System.Windows.Forms.TreeNode() {New System.Windows.Forms.TreeNode("My List")}), New System.Windows.Forms.TreeNode("Salat Setting"), New System.Windows.Forms.TreeNode("DayLight Saving Time"), New System.Windows.Forms.TreeNode("Notify Me"), New System.Windows.Forms.TreeNode("Preview"), New System.Windows.Forms.TreeNode("Save"), New System.Windows.Forms.TreeNode("Back")}), New System.Windows.Forms.TreeNode("Next Schedule"), New System.Windows.Forms.TreeNode("Day Schedule"), New System.Windows.Forms.TreeNode("Monthly Schedule"), New System.Windows.Forms.TreeNode("Fasting Schedule"), New System.Windows.Forms.TreeNode("Qibla Direction"), New System.Windows.Forms.TreeNode("Quick Reference"), New System.Windows.Forms.TreeNode("Exit")}), New System.Windows.Forms.TreeNode("About Persisting Twilight", New System.Windows.Forms.TreeNode() {New System.Windows.Forms.TreeNode("Nearest latitude"), New System.Windows.Forms.TreeNode("Nearest day"), New System.Windows.Forms.TreeNode("Middle of night"), New System.Windows.Forms.TreeNode("One seventh of night")})})
+        Me.tvQuickReference.SelectedImageIndex = -1
+        Me.tvQuickReference.Size = New System.Drawing.Size(240, 264)
+        Me.tvQuickReference.TabIndex = 0
         '
         'TabPage3
         '
@@ -128,7 +128,7 @@ Partial Class frmQuickReference
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(239, 295)
-        Me.Controls.Add(Me.tabQuickReferance)
+        Me.Controls.Add(Me.tabQuickReference)
         Me.Font = New System.Drawing.Font("Times New Roman", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
@@ -137,7 +137,7 @@ Partial Class frmQuickReference
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Quick Reference"
-        Me.tabQuickReferance.ResumeLayout(False)
+        Me.tabQuickReference.ResumeLayout(False)
         Me.TabPage1.ResumeLayout(False)
         Me.TabPage3.ResumeLayout(False)
         Me.TabPage2.ResumeLayout(False)

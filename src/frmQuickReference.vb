@@ -2,7 +2,7 @@ Option Explicit On
 Option Strict On
 Imports System.Resources
 Public Class frmQuickReference
-#Region "Initlaize Controls"
+#Region "Initialize Controls"
     ''' <summary>
     ''' Replaces the designer's fixed layout with bounds derived from the shared
     ''' SalatAlmanac.Common.gSize. It runs from Load, after InitializeComponent, so these values win
@@ -22,19 +22,19 @@ Public Class frmQuickReference
         ' The left edge is the form width less gSize.Width, halved. Me.Size was set to gSize just
         ' above, so this is normally 0. CInt rounds half to even, so a 1-pixel difference gives
         ' 0.5 and rounds to 0. The tab control is 25 pixels shorter than the form.
-        tabQuickReferance.Bounds = New Rectangle(CInt(Me.Width / 2 - SalatAlmanac.Common.gSize.Width / 2), 0, SalatAlmanac.Common.gSize.Width, SalatAlmanac.Common.gSize.Height - 25)
+        tabQuickReference.Bounds = New Rectangle(CInt(Me.Width / 2 - SalatAlmanac.Common.gSize.Width / 2), 0, SalatAlmanac.Common.gSize.Width, SalatAlmanac.Common.gSize.Height - 25)
         ' The tree and the information text box share one size: 10 pixels narrower and 50 pixels
         ' shorter than gSize, so they fit inside a tab page.
-        tvQuickRefernce.Bounds = New Rectangle(CInt(Me.Width / 2 - SalatAlmanac.Common.gSize.Width / 2), 0, SalatAlmanac.Common.gSize.Width - 10, SalatAlmanac.Common.gSize.Height - 50)
+        tvQuickReference.Bounds = New Rectangle(CInt(Me.Width / 2 - SalatAlmanac.Common.gSize.Width / 2), 0, SalatAlmanac.Common.gSize.Width - 10, SalatAlmanac.Common.gSize.Height - 50)
         txtQuickReference.Bounds = New Rectangle(CInt(Me.Width / 2 - SalatAlmanac.Common.gSize.Width / 2), 0, SalatAlmanac.Common.gSize.Width - 10, SalatAlmanac.Common.gSize.Height - 50)
         ' The panel is as tall as the whole form, which is taller than its tab page, so its lower
         ' part is clipped. The paint handler positions text by this full height.
         pnlMessage.Bounds = New Rectangle(CInt(Me.Width / 2 - SalatAlmanac.Common.gSize.Width / 2), 0 + 2, SalatAlmanac.Common.gSize.Width - 10, SalatAlmanac.Common.gSize.Height)
-        tvQuickRefernce.ForeColor = Color.Navy
+        tvQuickReference.ForeColor = Color.Navy
         ' Expands the two top-level nodes by position, so this relies on the designer's order of
         ' "Main Screen" then "About Persisting Twilight". Removing a root node makes this throw.
-        tvQuickRefernce.Nodes(0).Expand()
-        tvQuickRefernce.Nodes(1).Expand()
+        tvQuickReference.Nodes(0).Expand()
+        tvQuickReference.Nodes(1).Expand()
         txtAbout.Text = SalatAlmanac.Common.Description
 
     End Sub
@@ -47,7 +47,7 @@ Public Class frmQuickReference
     ''' designer must be matched by the Case below. A node with no matching Case shows only its
     ''' title.
     ''' </summary>
-    Private Sub tvQuickRefernce_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvQuickRefernce.AfterSelect
+    Private Sub tvQuickReference_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvQuickReference.AfterSelect
         Try
             ' Plain assignment, so the previous topic's text is replaced rather than appended to.
             txtQuickReference.Text = e.Node.Text.ToUpper & ControlChars.NewLine
@@ -138,7 +138,7 @@ Public Class frmQuickReference
             ' Index 1 is TabPage3, the information page, because the pages were added in the order
             ' TabPage1, TabPage3, TabPage2. Reordering the tabs in the designer changes which page
             ' is shown here.
-            tabQuickReferance.SelectedIndex = 1
+            tabQuickReference.SelectedIndex = 1
         Catch ex As Exception
             ' Any failure is shown to the user, and the form stays open on the current tab.
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)

@@ -49,7 +49,7 @@ Partial Public Class frmSetup
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents Label10 As System.Windows.Forms.Label
-    Friend WithEvents btnPeronalListBack As System.Windows.Forms.Button
+    Friend WithEvents btnPersonalListBack As System.Windows.Forms.Button
     Friend WithEvents btnMessageBack As System.Windows.Forms.Button
     Friend WithEvents pnlPreview As System.Windows.Forms.Panel
     Friend WithEvents btnPreview As System.Windows.Forms.Button
@@ -111,7 +111,7 @@ Partial Public Class frmSetup
         Me.nudLatDegree = New System.Windows.Forms.NumericUpDown
         Me.Label7 = New System.Windows.Forms.Label
         Me.Label10 = New System.Windows.Forms.Label
-        Me.btnPeronalListBack = New System.Windows.Forms.Button
+        Me.btnPersonalListBack = New System.Windows.Forms.Button
         Me.Label6 = New System.Windows.Forms.Label
         Me.pnlPreview = New System.Windows.Forms.Panel
         Me.btnMessageBack = New System.Windows.Forms.Button
@@ -408,7 +408,7 @@ Partial Public Class frmSetup
         Me.pnlPersonalList.Controls.Add(Me.nudLatDegree)
         Me.pnlPersonalList.Controls.Add(Me.Label7)
         Me.pnlPersonalList.Controls.Add(Me.Label10)
-        Me.pnlPersonalList.Controls.Add(Me.btnPeronalListBack)
+        Me.pnlPersonalList.Controls.Add(Me.btnPersonalListBack)
         Me.pnlPersonalList.Controls.Add(Me.Label6)
         Me.pnlPersonalList.Location = New System.Drawing.Point(0, 0)
         Me.pnlPersonalList.Name = "pnlPersonalList"
@@ -582,14 +582,14 @@ Partial Public Class frmSetup
         Me.Label10.TabIndex = 0
         Me.Label10.Text = "&Location"
         '
-        'btnPeronalListBack
+        'btnPersonalListBack
         '
-        Me.btnPeronalListBack.Font = New System.Drawing.Font("Times New Roman", 8.25!, System.Drawing.FontStyle.Bold)
-        Me.btnPeronalListBack.Location = New System.Drawing.Point(184, 264)
-        Me.btnPeronalListBack.Name = "btnPeronalListBack"
-        Me.btnPeronalListBack.Size = New System.Drawing.Size(52, 24)
-        Me.btnPeronalListBack.TabIndex = 22
-        Me.btnPeronalListBack.Text = "&Back"
+        Me.btnPersonalListBack.Font = New System.Drawing.Font("Times New Roman", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.btnPersonalListBack.Location = New System.Drawing.Point(184, 264)
+        Me.btnPersonalListBack.Name = "btnPersonalListBack"
+        Me.btnPersonalListBack.Size = New System.Drawing.Size(52, 24)
+        Me.btnPersonalListBack.TabIndex = 22
+        Me.btnPersonalListBack.Text = "&Back"
         '
         'Label6
         '

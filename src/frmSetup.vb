@@ -411,7 +411,7 @@ Public Class frmSetup
         lblEndDate.Parent.Controls.Add(dtpEndDate)
         lblEndDate.Parent.Controls.Remove(lblEndDate)
 
-        ' Athan stays disabled until Notify is checked; chkNotify_CheckStateChanged enables it.
+        ' Athan stays disabled until Notify is checked; chkNotify_CheckedChanged enables it.
         chkAthan.Enabled = False
     End Sub
     '.........................................................................................
@@ -686,7 +686,7 @@ Public Class frmSetup
             End If
             chkNotify.Checked = iSetupInfo.Notify
             SetNotifySalat(iSetupInfo.NotifyOnSalat)
-            ' Athan is restored after Notify because chkNotify_CheckStateChanged copies the Notify
+            ' Athan is restored after Notify because chkNotify_CheckedChanged copies the Notify
             ' state into chkAthan. If Athan were set first, the saved Athan value would be
             ' overwritten whenever the Notify state changes.
             chkAthan.Checked = iSetupInfo.Athan
@@ -1458,7 +1458,7 @@ Public Class frmSetup
     '
     '
     '.........................................................................................
-    Private Sub chkDayLightTime_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDayLightTime.CheckedChanged
+    Private Sub chkDayLightTime_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDayLightTime.CheckedChanged
         Try
             dtpStartDate.Enabled = chkDayLightTime.Checked
             dtpEndDate.Enabled = chkDayLightTime.Checked
@@ -1894,7 +1894,7 @@ Public Class frmSetup
     '
     '
     '.........................................................................................
-    Private Sub chkNotify_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkNotify.CheckedChanged
+    Private Sub chkNotify_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkNotify.CheckedChanged
         Try
             ' Athan follows Notify on every change, so Athan is never left on while Notify is off.
             chkAthan.Checked = chkNotify.Checked
@@ -2350,7 +2350,7 @@ Public Class frmSetup
         End Try
     End Sub
     '.........................................................................................
-    '   Name:       Handels btnPeronalListBack.Click
+    '   Name:       Handels btnPersonalListBack.Click
     '
     '   Type:       Private
     '
@@ -2370,7 +2370,7 @@ Public Class frmSetup
     '   Modified by:    Date:               Bug#:       Short Desc:
     '
     '.........................................................................................
-    Private Sub btnPeronalListBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPeronalListBack.Click
+    Private Sub btnPersonalListBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPersonalListBack.Click
         Try
             ' The list is written and cmbMyList rebound only when a row was added, edited or
             ' deleted since the panel was opened. Rebinding lets the setup combo show those rows.

@@ -6,12 +6,12 @@ Public Class FormTests
     Public Sub QuickReferenceTopicFillsTheInformationPage()
         Using zfQuickReference As New frmQuickReference
             zfQuickReference.Show()
-            Dim zTree As TreeView = CType(Member(zfQuickReference, "tvQuickRefernce"), TreeView)
+            Dim zTree As TreeView = CType(Member(zfQuickReference, "tvQuickReference"), TreeView)
             zTree.SelectedNode = zTree.Nodes(0).Nodes(0)
             Dim zText As String = CType(Member(zfQuickReference, "txtQuickReference"), TextBox).Text
             Assert.StartsWith("ALLAH NAMES" & ControlChars.NewLine, zText)
             Assert.Contains("'Start' button", zText)
-            Assert.Equal(1, CType(Member(zfQuickReference, "tabQuickReferance"), TabControl).SelectedIndex)
+            Assert.Equal(1, CType(Member(zfQuickReference, "tabQuickReference"), TabControl).SelectedIndex)
         End Using
     End Sub
 

@@ -19,7 +19,7 @@ Public Class PersonalListTests
             CType(Member(zfSetup, "txtMyLocation"), TextBox).Text = "Deleted"
             Click(CType(Member(zfSetup, "btnSavePersonList"), Control))
             Click(CType(Member(zfSetup, "btnDelete"), Control))
-            Click(CType(Member(zfSetup, "btnPeronalListBack"), Control))
+            Click(CType(Member(zfSetup, "btnPersonalListBack"), Control))
 
             Dim zRead As DataView = PersonalList.Load()
             Assert.Equal(1, zRead.Count)
