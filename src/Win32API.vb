@@ -2,7 +2,7 @@
 ''' Win32 declarations and message codes shared across the program.
 ''' </summary>
 Public Class Win32API
-#Region " Const Pt.1001-1004 PT_CHANGE"
+#Region " PostMessage Constants "
     'Constants used with PostMessage
 
     Public Const PTSERVICE_START  As Int32 = 1001
@@ -18,7 +18,7 @@ Public Class Win32API
 
 #End Region
 
-#Region "  Const Pt.2:SND_SYNC,SND_ASYNC,SND_RESOURCE,SND_FILENAME "
+#Region " PlaySound Flags "
     Public Const SND_SYNC     As Int32 = &H0000   '  play synchronously (default)
     Public Const SND_ASYNC    As Int32 = &H0001   '  play asynchronously
     Public Const SND_FILENAME As Int32 = &H20000  '  name is a file
@@ -29,7 +29,7 @@ Public Class Win32API
     Public Const SND_RESOURCE As Int32 = &H40004  '  name is a resource name or atom
 #End Region
 
-#Region " Declare Pt1."
+#Region " Declarations "
 
     ''' <summary>
     ''' Returns 0 when no top-level window matches.
