@@ -150,7 +150,7 @@ Public Class Calculator
     End Function
     Private Function RadianToCompassBearing(ByVal rad As Single) As Single
         ' Shifts the angle into 0..2pi, so -pi/2 becomes 3pi/2, which is 270 degrees or due west.
-        Return (rad + (2 * pi)) Mod (2 * pi)
+        Return (rad + tpi) Mod tpi
     End Function
     ''' <summary>
     ''' For 12.5 degrees the parts are 12 degrees, 30 minutes and 0 seconds.

@@ -255,7 +255,7 @@ Public Module Common
         'time on the screen.
 
         Dim iY As Integer
-        Dim iFont As New Font(ENGLISH_FONT, 12, FontStyle.Bold)
+        Dim iFont As New Font(ENGLISH_FONT, SUB_HEADER, FontStyle.Bold)
         Dim iSalat As New Salat
         Dim iFajr, iDhuhr, iAsr, iMaghrib, iIsha As Salat.SalatInfo
 
@@ -326,7 +326,7 @@ Public Module Common
         Dim iSalat As New Salat
         Dim iSunInfo As Calculator.SunInfo
         Dim iText As String
-        Dim iFont As New Font(ENGLISH_FONT, 8, FontStyle.Italic)
+        Dim iFont As New Font(ENGLISH_FONT, NORMAL, FontStyle.Italic)
 
         iSunInfo = iSalat.GetSunInfo(iLocation, Now)
 

@@ -76,8 +76,8 @@ Public Class frmAllahNames
         Dim cLine As Int16
         Dim rect As Rectangle
         Dim mImage As Bitmap
-        Dim nFont As New Font("Times New Roman", 9, FontStyle.Bold)
-        Dim sFont As New Font("Times New Roman", 8, FontStyle.Bold)
+        Dim nFont As New Font(Common.ENGLISH_FONT, Common.SUB_SUB_HEADER, FontStyle.Bold)
+        Dim sFont As New Font(Common.ENGLISH_FONT, Common.NORMAL, FontStyle.Bold)
 
         ' Layout is measured from a quarter of the form height; with height 320 the image is drawn
         ' at y 80, the pronunciation at 145 and the meaning at 170.
@@ -155,7 +155,7 @@ Public Class frmAllahNames
             gGraphics = Me.CreateGraphics()
             LoadData()
             ' One name per second once Start is pressed; the timer stays off until then.
-            Timer.Interval = 1000
+            Timer.Interval = Common.ONE_SECOND
             Timer.Enabled = False
 
         Catch ex As Exception

@@ -148,9 +148,9 @@ Public Class frmQuickReference
 
 #Region "Panel Paint"
     Private Sub pnlMessage_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlMessage.Paint
-        Dim tFont As New Font("Times New Roman", 14, FontStyle.Bold)
-        Dim vFont As New Font("Times New Roman", 12, FontStyle.Bold)
-        Dim cFont As New Font("Times New Roman", 8, FontStyle.Italic)
+        Dim tFont As New Font(SalatAlmanac.Common.ENGLISH_FONT, SalatAlmanac.Common.HEADER, FontStyle.Bold)
+        Dim vFont As New Font(SalatAlmanac.Common.ENGLISH_FONT, SalatAlmanac.Common.SUB_HEADER, FontStyle.Bold)
+        Dim cFont As New Font(SalatAlmanac.Common.ENGLISH_FONT, SalatAlmanac.Common.NORMAL, FontStyle.Italic)
         Try
             ' The background is sized to the panel. The bismillah below is sized to gSize, so the
             ' two scale independently if they ever differ.
