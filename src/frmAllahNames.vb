@@ -95,7 +95,7 @@ Public Class frmAllahNames
             mImage = New Bitmap(Assembly.GetAssembly(Me.GetType()).GetManifestResourceStream(Me.GetType(), sfileName))
             ' The background strip from y 50 to y 200 is drawn first, at its own position and
             ' centred, so the new image and text land on top of it.
-            gGraphics.DrawImage(Common.gKhana_e_Kaba_Image, CInt(CType((Me.Width / 2) - (Common.gKhana_e_Kaba_Image.Width / 2), Single)), rect.Y, rect, GraphicsUnit.Pixel)
+            gGraphics.DrawImage(Common.gKhana_e_Kaba_Image, CInt((Me.Width / 2) - (Common.gKhana_e_Kaba_Image.Width / 2)), rect.Y, rect, GraphicsUnit.Pixel)
             gGraphics.DrawImage(mImage, CType(((Me.Size.Width / 2) - (mImage.Size.Width / 2)), Single), cLine)
             ' Each call loads its own bitmap, so it is released once drawn.
             mImage.Dispose()
@@ -104,11 +104,11 @@ Public Class frmAllahNames
             If Not IsDBNull(gAllahNames.Item(cRow)("Pronounce")) Then
                 If Common.gAllahNameRow = 85 Or Common.gAllahNameRow = 86 Then
                     Dim pArr As String() = Split(CType(gAllahNames.Item(cRow)("Pronounce"), String), ",")
-                    Common.WriteString(Trim(pArr(0)), nFont, Me.Size.Width, CType(cLine, Int16), gGraphics)
+                    Common.WriteString(Trim(pArr(0)), nFont, Me.Size.Width, cLine, gGraphics)
                     cLine = CType(cLine + 15, Int16)
-                    Common.WriteString(Trim(pArr(1)), nFont, Me.Size.Width, CType(cLine, Int16), gGraphics)
+                    Common.WriteString(Trim(pArr(1)), nFont, Me.Size.Width, cLine, gGraphics)
                 Else
-                    Common.WriteString(CType(gAllahNames.Item(cRow)("Pronounce"), String), nFont, Me.Size.Width, CType(cLine, Int16), gGraphics)
+                    Common.WriteString(CType(gAllahNames.Item(cRow)("Pronounce"), String), nFont, Me.Size.Width, cLine, gGraphics)
                 End If
             End If
             ' The meaning sits 25 pixels below the last pronunciation line, e.g. at 185 instead of
