@@ -669,10 +669,10 @@ Public Class frmSetup
 
             ' A stored value outside those same ranges raises an exception on assignment, and the
             ' Load handler shows it.
-            nudFajrtwilightangle.Value = CDec(iSetupInfo.FajrTwilightAngle)
-            nudAsrShadowLength.Value = CDec(iSetupInfo.AsrShadowlength)
-            nudMaghribAdjustment.Value = CDec(iSetupInfo.MaghribAdjustment)
-            nudIshaatwilightangle.Value = CDec(iSetupInfo.IshaTwilightAngle)
+            nudFajrtwilightangle.Value = iSetupInfo.FajrTwilightAngle
+            nudAsrShadowLength.Value = iSetupInfo.AsrShadowlength
+            nudMaghribAdjustment.Value = iSetupInfo.MaghribAdjustment
+            nudIshaatwilightangle.Value = iSetupInfo.IshaTwilightAngle
             ' The check box is set before the dates on purpose. Checking it raises
             ' CheckedChanged, which calls SetDaylightsaving and fills both pickers with the
             ' April and October suggestions. Only the saved dates assigned after that call
