@@ -53,10 +53,8 @@ Public Class Calculator
         ' gives 24 or 0 hours instead of the NaN of Math.Acos.
         DayLight = 24 - (24 / pi) * Math.Acos(Math.Max(-1, Math.Min(1, (Math.Sin(0.8333 * (pi / 180)) + Math.Sin(iLat * pi / 180) * Math.Sin(Decli)) / (Math.Cos(iLat * pi / 180) * Math.Cos(Decli)))))
 
-        Dim TimeOfDay As TimeSpan
         ' The span since MyDate, so a full 24 hours stays 24 and does not wrap to zero.
-        TimeOfDay = MyDate.AddHours(DayLight).Subtract(MyDate)
-        Return TimeOfDay.TotalHours
+        Return MyDate.AddHours(DayLight).Subtract(MyDate).TotalHours
     End Function
     ''' <summary>
     ''' Great-circle distance in kilometres on a 6371 km sphere; one degree of arc along the equator
@@ -191,28 +189,27 @@ Public Class Calculator
     ''' N, S, E or W returns 0.
     ''' </summary>
     Protected Function DegreeToDecimal(ByVal iValue As String) As Single
-        Dim d_Date As Single
+        Dim d_Decimal As Single
         Dim d_Degree As Single
-        Dim d_Minutes, _
-        d_Seconds As Single
+        Dim d_Minutes As Single
         Dim d_String() As String
         d_String = Split(iValue, "-")
         'Get the Minutes part
-        d_Minutes = CSng(d_String(1)) + d_Seconds       'd_Seconds is Zero, Not Needed. Seconds values are set as constants.
+        d_Minutes = CSng(d_String(1))
         d_Minutes = Math.Round(d_Minutes / 60, 2)
         'CONVERT FROM STRING TO NUMBER AND SET INTEGERS BEFORE COMPUTING
         d_Degree = CSng(d_String(0)) + d_Minutes
         Select Case d_String(2)
             Case "N"
-                d_Date = d_Degree
+                d_Decimal = d_Degree
             Case "S"
-                d_Date = d_Degree * -1
+                d_Decimal = d_Degree * -1
             Case "E"
-                d_Date = d_Degree
+                d_Decimal = d_Degree
             Case "W"
-                d_Date = d_Degree * -1
+                d_Decimal = d_Degree * -1
         End Select
-        Return d_Date
+        Return d_Decimal
     End Function
     Protected Function day2000(ByVal year As Integer, ByVal month As Integer, ByVal day As Integer, ByVal hour As Integer, ByVal min As Integer, ByVal sec As Double, Optional ByVal greg As Short = 1) As Double
 
