@@ -206,9 +206,8 @@ Public Module Common
         Dim iStringArray() As String
         Dim iCounter As Short
 
-        ' The literal "|" is the same separator as CR, which the message properties below use to
-        ' mark their line breaks.
-        iStringArray = Split(iText, "|")
+        ' CR is the separator the message properties below use to mark their line breaks.
+        iStringArray = Split(iText, CR)
         For iCounter = 0 To iStringArray.GetUpperBound(0)
             ' TrimStart drops spaces that follow a "|" in the source text, so continued lines
             ' still start at the left margin.
